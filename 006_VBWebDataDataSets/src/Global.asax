@@ -1,0 +1,1 @@
+<%@ Application Inherits="VB_Web_Data_DataSets.Global" %>
