@@ -28,7 +28,7 @@ namespace ReportsExample
 
             // The Suppliers DataSet filled with two suppliers, one found again by its ID.
             var suppliers = new Suppliers();
-            suppliers.Supplier.AddSupplierRow("Northwind Traders", "1 Harbour Road", "", "Seattle", "WA", "USA", "98101", "555-0100");
+            suppliers.Supplier.AddSupplierRow("Harbour Traders", "1 Harbour Road", "", "Seattle", "WA", "USA", "98101", "555-0100");
             suppliers.Supplier.AddSupplierRow("Tokyo Foods", "9 Sakura Street", "", "Tokyo", "", "Japan", "100-0001", "555-0199");
             Suppliers.SupplierRow found = suppliers.Supplier.FindBySupplier_ID(1);
             Console.WriteLine("Supplier " + found.Supplier_ID + ": " + found.Supplier_Name + ", " + found.City + ", " + found.Country + ", " + found.Phone);
