@@ -151,8 +151,8 @@ namespace CRDatasetDataSourceSample
         }
         
         /// <summary>
-        /// Each call builds a new Suppliers instance. The caller's Site is passed on so the report
-        /// shares this component's design-time container.
+        /// Each call builds a new Suppliers instance. This component's Site is passed on so the
+        /// report shares this component's design-time container.
         /// </summary>
         public virtual ReportDocument CreateReport()
         {

@@ -27,8 +27,8 @@ Public Class Suppliers
     End Sub
 
     Protected Sub New(ByVal info As System.Runtime.Serialization.SerializationInfo, ByVal context As System.Runtime.Serialization.StreamingContext)
-        ' The schema travels as an XSD string under "XmlSchema". When it is absent, the default
-        ' schema from InitClass is built instead.
+        ' The schema travels as an XSD string under "XmlSchema". A missing entry throws; when it
+        ' holds Nothing, the default schema from InitClass is built instead.
         Dim strSchema As String = CType(info.GetValue("XmlSchema", GetType(String)), String)
         If strSchema Is Nothing = False Then
             Dim ds As New DataSet
