@@ -165,8 +165,7 @@ namespace CRDatasetDataSourceSample
         {
             // Returning null tells the viewer to build its default cache key for this request
             // instead of a custom one.
-            string key = null;
-            return key;
+            return null;
         }
     }
 }

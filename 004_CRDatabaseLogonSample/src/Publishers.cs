@@ -111,9 +111,7 @@ namespace CRDatabaseLogonSample
         public virtual string GetCustomizedCacheKey(RequestContext request)
         {
             // A null key leaves the cache key to the default built from the request.
-            string key = null;
-            
-            return key;
+            return null;
         }
     }
 }

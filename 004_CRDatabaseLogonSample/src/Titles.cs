@@ -112,9 +112,7 @@ namespace CRDatabaseLogonSample
         public virtual string GetCustomizedCacheKey(RequestContext request)
         {
             // Returning null lets the cache build its key from the request itself.
-            string key = null;
-            
-            return key;
+            return null;
         }
     }
 }

@@ -73,8 +73,7 @@ namespace CRSetDiscreteParametersSample
         {
             // Returning null supplies no custom key, leaving the cache to use its default key for
             // the request.
-            string key = null;
-            return key;
+            return null;
         }
     }
 }
