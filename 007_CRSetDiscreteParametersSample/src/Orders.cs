@@ -96,9 +96,8 @@ namespace CRSetDiscreteParametersSample
         {
             get
             {
-                // The cast assumes the collection entry implements IParameterField; values set
-                // through it apply to this report instance only.
-                return ((IParameterField)(this.DataDefinition.ParameterFields[0]));
+                // Values set through it apply to this report instance only.
+                return this.DataDefinition.ParameterFields[0];
             }
         }
         
@@ -108,7 +107,7 @@ namespace CRSetDiscreteParametersSample
         {
             get
             {
-                return ((IParameterField)(this.DataDefinition.ParameterFields[1]));
+                return this.DataDefinition.ParameterFields[1];
             }
         }
         
@@ -118,7 +117,7 @@ namespace CRSetDiscreteParametersSample
         {
             get
             {
-                return ((IParameterField)(this.DataDefinition.ParameterFields[2]));
+                return this.DataDefinition.ParameterFields[2];
             }
         }
         
@@ -128,7 +127,7 @@ namespace CRSetDiscreteParametersSample
         {
             get
             {
-                return ((IParameterField)(this.DataDefinition.ParameterFields[3]));
+                return this.DataDefinition.ParameterFields[3];
             }
         }
         
@@ -138,7 +137,7 @@ namespace CRSetDiscreteParametersSample
         {
             get
             {
-                return ((IParameterField)(this.DataDefinition.ParameterFields[4]));
+                return this.DataDefinition.ParameterFields[4];
             }
         }
         
@@ -150,7 +149,7 @@ namespace CRSetDiscreteParametersSample
             {
                 // Current date and current time are separate parameters at positions 5 and 6, so
                 // callers supply each on its own.
-                return ((IParameterField)(this.DataDefinition.ParameterFields[5]));
+                return this.DataDefinition.ParameterFields[5];
             }
         }
         
@@ -160,7 +159,7 @@ namespace CRSetDiscreteParametersSample
         {
             get
             {
-                return ((IParameterField)(this.DataDefinition.ParameterFields[6]));
+                return this.DataDefinition.ParameterFields[6];
             }
         }
     }
