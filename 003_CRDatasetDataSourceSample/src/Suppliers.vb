@@ -191,14 +191,12 @@ Public Class Suppliers
 
         Friend Sub New(ByVal table As DataTable)
             MyBase.New(table.TableName)
-            Dim stringLocale As String
             ' Only settings that differ from the source table's DataSet are copied. The rest are
             ' inherited from the DataSet this table is added to.
             If (table.CaseSensitive <> table.DataSet.CaseSensitive) Then
                 Me.CaseSensitive = table.CaseSensitive
             End If
-            stringLocale = table.Locale.ToString
-            If (stringLocale <> table.DataSet.Locale.ToString) Then
+            If (table.Locale.ToString <> table.DataSet.Locale.ToString) Then
                 Me.Locale = table.Locale
             End If
             If (table.Namespace <> table.DataSet.Namespace) Then
